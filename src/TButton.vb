@@ -9,11 +9,6 @@ Public Class TButton : Inherits Control
 
 #Region "Control"
     Private State As MouseStates
-    Enum MouseStates
-        None = 0
-        Over = 1
-        Down = 2
-    End Enum
     Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
         ' State takes the integer value that matches MouseStates (1 = Over).
         State = 1 : Invalidate() : MyBase.OnMouseEnter(e) : End Sub
@@ -168,3 +163,9 @@ Public Class TButton : Inherits Control
         MyBase.OnClick(Nothing)
     End Sub
 End Class
+
+Enum MouseStates
+    None = 0
+    Over = 1
+    Down = 2
+End Enum

@@ -1,0 +1,6 @@
+''' <summary>
+''' Text box of the dark control set. The form gives it its colours.
+''' </summary>
+Class RichTextBoxX
+    Inherits RichTextBox
+End Class
