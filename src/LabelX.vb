@@ -91,8 +91,6 @@ Class LabelX
         BackColor = Parent.BackColor
         ForeColor = color_
         Font = New Font("Microsoft Sans Serif", 8.5F)
-        ' Set on every handle creation, replacing any Text assigned before.
-        Text = "About Description"
         MyBase.OnHandleCreated(e)
     End Sub
 

@@ -7,7 +7,6 @@ Class Theme : Inherits Control
         Dock = DockStyle.Fill
         Me.SetStyle(ControlStyles.SupportsTransparentBackColor Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.AllPaintingInWmPaint Or ControlStyles.UserPaint, True)
         DoubleBuffered = True
-        Text = "About"
         ' Sent to the back so sibling controls on the same parent stay visible above this filled
         ' surface.
         SendToBack()
