@@ -149,7 +149,14 @@ Class LabelX
                         G.DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Text.Length))
                         ' Runs during painting in the Down state, so every repaint while pressed
                         ' passes Link_ to Process.Start. Blank or whitespace links are skipped.
-                        If Not String.IsNullOrWhiteSpace(Link_) Then Process.Start(Link_)
+                        ' Mono on Linux fails to open an address itself (its shell execute never reaches
+                        ' xdg-open), so there the address is handed to xdg-open.
+                        If String.IsNullOrWhiteSpace(Link_) Then
+                        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+                            Process.Start("xdg-open", Link_)
+                        Else
+                            Process.Start(Link_)
+                        End If
                 End Select
         End Select
 
