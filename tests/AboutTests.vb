@@ -1,0 +1,35 @@
+''' <summary>
+''' Job 7: the About box, opened from the main window's "About" label.
+''' </summary>
+<TestFixture>
+Public Class AboutTests
+    <Test>
+    Public Sub TheAboutBoxShowsItsLinesAndItsLinksOpenTheirAddresses()
+        ' With no desktop, xdg-open hands an address to $BROWSER: this one notes it.
+        Dim folder As String = Path.GetDirectoryName(MakePack(ThemeText))
+        Dim opened As String = Path.Combine(folder, "opened.txt")
+        Dim browser As String = Path.Combine(folder, "browser")
+        File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$@"" >> " & opened & vbLf)
+        Process.Start("chmod", "+x " & browser).WaitForExit()
+        Environment.SetEnvironmentVariable("BROWSER", browser)
+        My.MyProject.Forms.About = Nothing
+        Dim main As New Frmain()
+        main.Show()
+        Dim box As About = My.MyProject.Forms.About
+        Dim shown As New List(Of String)
+
+        Answering(Sub() Click(main.LabelX1), Sub(dialog)
+                                                 shown.Add(box.Theme1.Text)
+                                                 shown.AddRange({box.LabelX1, box.LabelX2, box.LabelX3, box.LabelX4, box.LabelX5, box.LabelX6, box.LabelX7, box.LabelX8}.Select(Function(label) label.Text))
+                                                 Click(box.LabelX5)
+                                                 Click(box.LabelX6)
+                                                 box.TButton1.PerformClick()
+                                             End Sub)
+
+        Assert.That(shown, [Is].EqualTo({"About", "Windows Theme Viewer ", "- Simple interface.", "-  Easy to use.", "-  And free all time.",
+                                         "contact@sampledev.example", "FaceBook  sampledev", "www.sampledev.example", "Youtbe  @sampledev"}))
+        Assert.That(box.Visible, [Is].False)
+        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Contains("mailto:contact@sampledev.example") AndAlso File.ReadAllText(opened).Contains("https://www.facebook.com/sampledev")))
+        main.Dispose()
+    End Sub
+End Class
