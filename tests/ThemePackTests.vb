@@ -145,13 +145,13 @@ Public Class ThemePackTests
         Dim shown As New List(Of String)
 
         Answering(Sub() Main.BtnDetails.PerformClick(), Sub(dialog)
-                                                             shown.AddRange({details.LabelX5.Text, details.LabelX9.Text, details.LabelX6.Text, details.Interval_.Value.ToString(), Hex(details.ColorX1.SetColor.ToArgb())})
+                                                             shown.AddRange({Main.Theme1.Text, details.Theme1.Text, details.LabelX5.Text, details.LabelX9.Text, details.LabelX6.Text, details.Interval_.Value.ToString(), Hex(details.ColorX1.SetColor.ToArgb())})
                                                              shown.AddRange(details.ComboBackground.Items.Cast(Of String)().Concat(details.ComboSound.Items.Cast(Of String)()))
                                                              details.BtnOk.PerformClick()
                                                          End Sub)
         Answering(Sub() Main.BtnDetails.PerformClick(), Sub(dialog) Click(details.CloseButton1))
 
-        Assert.That(shown.Select(Function(s) s.Trim()), [Is].EqualTo({"Ocean Test", "%ThemeDir%logo.png", "0XC40078D7", "30000", "C40078D7", "img1.jpg", "img2.png", "ding.wav"}))
+        Assert.That(shown.Select(Function(s) s.Trim()), [Is].EqualTo({".: Windows Theme Viewer :.", "Details", "Ocean Test", "%ThemeDir%logo.png", "0XC40078D7", "30000", "C40078D7", "img1.jpg", "img2.png", "ding.wav"}))
         Assert.That(details.Visible, [Is].False)
     End Sub
 
