@@ -74,7 +74,7 @@ Public Class ThemePackTests
 
         Main.ListTheme.SelectedNode = Node(3, "arrow.cur")
         Assert.That(File.ReadAllBytes(Path.Combine(Path.GetTempPath(), "WTVCURSOR", "arrow.cur")), [Is].EqualTo(Entry("arrow.cur")))
-        Assert.That(Main.ListTheme.Cursor, [Is].Not.EqualTo(Cursors.Default))
+        Assert.That(Main.ListTheme.Cursor.Handle, [Is].Not.EqualTo(IntPtr.Zero).And.Not.EqualTo(Cursors.Default.Handle))
         Raise(Main.ListTheme, "OnMouseLeave", EventArgs.Empty)
         Assert.That(Main.ListTheme.Cursor, [Is].EqualTo(Cursors.Default))
 
