@@ -151,11 +151,8 @@ Class LabelX
                         ' passes Link_ to Process.Start. Blank or whitespace links are skipped.
                         ' Mono on Linux fails to open an address itself (its shell execute never reaches
                         ' xdg-open), so there the address is handed to xdg-open.
-                        If String.IsNullOrWhiteSpace(Link_) Then
-                        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
-                            Process.Start("xdg-open", Link_)
-                        Else
-                            Process.Start(Link_)
+                        If Not String.IsNullOrWhiteSpace(Link_) Then
+                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", Link_) Else Process.Start(Link_)
                         End If
                 End Select
         End Select
