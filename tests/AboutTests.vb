@@ -6,7 +6,7 @@ Public Class AboutTests
     <Test>
     Public Sub TheAboutBoxShowsItsLinesAndItsLinksOpenTheirAddresses()
         ' With no desktop, xdg-open hands an address to $BROWSER: this one notes it.
-        Dim folder As String = Path.GetDirectoryName(MakePack(ThemeText))
+        Dim folder As String = NewFolder()
         Dim opened As String = Path.Combine(folder, "opened.txt")
         Dim browser As String = Path.Combine(folder, "browser")
         File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$@"" >> " & opened & vbLf)

@@ -9,8 +9,7 @@ Public Class ProgramTests
     ''' Copies the built program to a new folder, without the two cabinet libraries.
     ''' </summary>
     Private Shared Function CopyOfProgram() As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "wtv-" & Guid.NewGuid().ToString("N"))
-        Directory.CreateDirectory(folder)
+        Dim folder As String = NewFolder()
         For Each file As String In Directory.GetFiles(Built).Where(Function(f) Not Path.GetFileName(f).StartsWith("Microsoft.Deployment.Compression"))
             IO.File.Copy(file, Path.Combine(folder, Path.GetFileName(file)))
         Next

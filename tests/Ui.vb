@@ -9,12 +9,16 @@ Module Ui
         "[Control Panel\Desktop]", "Wallpaper=%ThemeDir%DesktopBackground\img1.jpg", "", "[VisualStyles]", "ColorizationColor=0XC40078D7", "",
         "[Slideshow]", "Interval=30000", "")
 
+    Function NewFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "wtv-" & Guid.NewGuid().ToString("N"))).FullName
+    End Function
+
     ''' <summary>
     ''' Makes ocean.themepack in a new folder: the theme text, two backgrounds in a subfolder, the
     ''' brand image, a 12000-frame 16-bit wav and a cursor. Each file stays beside the pack.
     ''' </summary>
     Function MakePack(ByVal text As String) As String
-        Dim folder As String = Path.Combine(Path.GetTempPath(), "wtv-" & Guid.NewGuid().ToString("N"))
+        Dim folder As String = NewFolder()
         Directory.CreateDirectory(Path.Combine(folder, "DesktopBackground"))
         File.WriteAllText(Path.Combine(folder, "ocean.theme"), text)
         Call New Bitmap(64, 48).Save(Path.Combine(folder, "DesktopBackground/img1.jpg"), Imaging.ImageFormat.Jpeg)
