@@ -150,9 +150,10 @@ Class LabelX
                         ' Runs during painting in the Down state, so every repaint while pressed
                         ' passes Link_ to Process.Start. Blank or whitespace links are skipped.
                         ' Mono on Linux fails to open an address itself (its shell execute never reaches
-                        ' xdg-open), so there the address is handed to xdg-open.
+                        ' xdg-open), so there the address is handed to xdg-open, as http:// when it has no
+                        ' scheme (xdg-open takes "www." text for a file name, where Windows' shell opens it).
                         If Not String.IsNullOrWhiteSpace(Link_) Then
-                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", Link_) Else Process.Start(Link_)
+                            If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", If(Link_.Contains(":"), Link_, "http://" & Link_)) Else Process.Start(Link_)
                         End If
                 End Select
         End Select

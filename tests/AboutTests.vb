@@ -23,13 +23,16 @@ Public Class AboutTests
                                                  shown.AddRange({box.LabelX1, box.LabelX2, box.LabelX3, box.LabelX4, box.LabelX5, box.LabelX6, box.LabelX7, box.LabelX8}.Select(Function(label) label.Text))
                                                  Click(box.LabelX5)
                                                  Click(box.LabelX6)
+                                                 Click(box.LabelX7)
+                                                 Click(box.LabelX8)
                                                  box.TButton1.PerformClick()
                                              End Sub)
 
         Assert.That(shown, [Is].EqualTo({"About", "Windows Theme Viewer ", "- Simple interface.", "-  Easy to use.", "-  And free all time.",
                                          "contact@sampledev.example", "FaceBook  sampledev", "www.sampledev.example", "Youtbe  @sampledev"}))
         Assert.That(box.Visible, [Is].False)
-        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Contains("mailto:contact@sampledev.example") AndAlso File.ReadAllText(opened).Contains("https://www.facebook.com/sampledev")))
+        Dim links As String() = {"mailto:contact@sampledev.example", "https://www.facebook.com/sampledev", "http://www.sampledev.example", "https://www.youtube.com/channel/SAMPLE_CHANNEL_ID"}
+        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso links.All(Function(link) File.ReadAllLines(opened).Contains(link))))
         main.Dispose()
     End Sub
 End Class
