@@ -32,7 +32,7 @@ Public Class AboutTests
                                          "contact@sampledev.example", "FaceBook  sampledev", "www.sampledev.example", "Youtbe  @sampledev"}))
         Assert.That(box.Visible, [Is].False)
         Dim links As String() = {"mailto:contact@sampledev.example", "https://www.facebook.com/sampledev", "http://www.sampledev.example", "https://www.youtube.com/channel/SAMPLE_CHANNEL_ID"}
-        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso links.All(Function(link) File.ReadAllLines(opened).Contains(link))))
+        Assert.That(WaitFor(Function() File.Exists(opened) AndAlso Not links.Except(File.ReadAllLines(opened)).Any()))
         main.Dispose()
     End Sub
 End Class
