@@ -48,9 +48,11 @@ Public Class Frmain
                 End If
                 ' The pack is read as a cabinet archive. Each entry goes under a root node by
                 ' index: 0 Theme, 1 Images, 2 Sounds, 3 Cursors, the order the designer adds them
-                ' in.
+                ' in. The .theme entries are read first, so every image is checked against this
+                ' pack's theme text, which is empty when the pack has none.
                 Dim cabex As New CabInfo(Themepath)
-                For Each Filenex As CabFileInfo In cabex.GetFiles
+                ThemeReader = ""
+                For Each Filenex As CabFileInfo In cabex.GetFiles.OrderBy(Function(f) IO.Path.GetExtension(f.Name).ToLower <> ".theme")
                     Select Case IO.Path.GetExtension(Filenex.Name).ToLower
                         Case ".theme"
                             ListTheme.Nodes(0).Nodes.Add(Filenex.Name)

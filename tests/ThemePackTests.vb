@@ -40,6 +40,14 @@ Public Class ThemePackTests
 
     <Test>
     Public Sub OpeningAPackListsEachEntryUnderItsRootAndShowsTheThemeText()
+        ' An image listed before the .theme entry is checked against the theme text too; a pack with
+        ' no .theme entry keeps nothing of the previous pack's text.
+        OpenPack(MakePack(ThemeText, "DesktopBackground/img1.jpg ocean.theme"))
+        Assert.That(Node(1, "img1.jpg").ForeColor, [Is].EqualTo(Color.Red))
+        OpenPack(MakePack(ThemeText, "DesktopBackground/img1.jpg ding.wav"))
+        Assert.That(Node(1, "img1.jpg").ForeColor, [Is].Not.EqualTo(Color.Red))
+        Assert.That(My.MyProject.Forms.MoreOption.Interval_.Value, [Is].EqualTo(0))
+
         OpenPack(Pack)
 
         Dim listed = Main.ListTheme.Nodes.Cast(Of TreeNode)().Select(Function(root) root.Text & ":" & String.Join(",", root.Nodes.Cast(Of TreeNode)().Select(Function(n) n.Text)))

@@ -15,9 +15,10 @@ Module Ui
 
     ''' <summary>
     ''' Makes ocean.themepack in a new folder: the theme text, two backgrounds in a subfolder, the
-    ''' brand image, a 12000-frame 16-bit wav and a cursor. Each file stays beside the pack.
+    ''' brand image, a 12000-frame 16-bit wav and a cursor; the pack holds those that entries names,
+    ''' in its order. Each file stays beside the pack.
     ''' </summary>
-    Function MakePack(ByVal text As String) As String
+    Function MakePack(ByVal text As String, Optional ByVal entries As String = "ocean.theme DesktopBackground/img1.jpg DesktopBackground/img2.png logo.png ding.wav arrow.cur") As String
         Dim folder As String = NewFolder()
         Directory.CreateDirectory(Path.Combine(folder, "DesktopBackground"))
         File.WriteAllText(Path.Combine(folder, "ocean.theme"), text)
@@ -33,7 +34,7 @@ Module Ui
             Next
         End Using
         File.WriteAllBytes(Path.Combine(folder, "arrow.cur"), New Byte() {0, 0, 2, 0, 1, 0, 16, 16, 0, 0, 0, 0, 0, 0, 1, 2, 3})
-        Dim gcab As Process = Process.Start(New ProcessStartInfo("gcab", "-c -z ocean.themepack ocean.theme DesktopBackground/img1.jpg DesktopBackground/img2.png logo.png ding.wav arrow.cur") With {.WorkingDirectory = folder, .UseShellExecute = False})
+        Dim gcab As Process = Process.Start(New ProcessStartInfo("gcab", "-c -z ocean.themepack " & entries) With {.WorkingDirectory = folder, .UseShellExecute = False})
         gcab.WaitForExit()
         Return Path.Combine(folder, "ocean.themepack")
     End Function
