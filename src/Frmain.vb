@@ -225,17 +225,15 @@ Public Class Frmain
         If ListTheme.Nodes.Count = 0 Then Exit Sub
 
         ' The filter allows only the extension of the selected entry.
-        Dim saveDialog As New SaveFileDialog With {.Filter = "Supported file |" & Path.GetExtension(ListTheme.SelectedNode.Text), .FileName = ListTheme.SelectedNode.Text}
+        Dim saveDialog As New SaveFileDialog With {.Filter = "Supported file |*" & Path.GetExtension(ListTheme.SelectedNode.Text), .FileName = ListTheme.SelectedNode.Text}
         If saveDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
 
             ' These cases match the root node Name values set in the designer.
             Select Case ListTheme.SelectedNode.Parent.Name
                 Case "Theme"
-                    ' A file that already exists is left as it is.
-                    If Not File.Exists(saveDialog.FileName) Then
-                        File.Create(saveDialog.FileName).Close()
-                        File.WriteAllText(saveDialog.FileName, ThemeReader)
-                    End If
+                    ' The dialog has asked before an existing file is overwritten.
+                    File.Create(saveDialog.FileName).Close()
+                    File.WriteAllText(saveDialog.FileName, ThemeReader)
                 Case "Images"
                     Dim savedImage As Image = FileExtract.Extractimage(ListTheme.SelectedNode.Text, Themepath)
                     ' The format comes from the extension of the chosen file name, not from the
