@@ -419,15 +419,15 @@ Class CloseButton
     End Sub
 
     ''' <summary>
-    ''' Only a left-button release counts as a click. OnClick runs before MyBase.OnMouseUp, and
-    ''' Nothing is passed as its EventArgs.
+    ''' A left-button release marks the click. The Click event itself is raised once, by the base
+    ''' click handling through OnClick.
     ''' </summary>
     Protected Overrides Sub OnMouseUp(e As MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
         ' Invalidate only queues a repaint. Clicked_ is therefore already set by the time OnPaint
         ' reads it.
-        If e.Button = MouseButtons.Left Then MyBase.OnClick(Nothing)
+        If e.Button = MouseButtons.Left Then Clicked_ = True
         MyBase.OnMouseUp(e)
     End Sub
 
@@ -493,13 +493,13 @@ Class CloseButton
         ' Click
         If Clicked_ Then
             ' The click is acted on here, during painting, not in OnClick. OnMouseUp sets Clicked_
-            ' through OnClick, and the Invalidate queued before it produces this paint. When
-            ' CloseApp is True, End stops the whole process at once. Otherwise only the parent
-            ' form is closed.
+            ' and OnClick, and the Invalidate queued there produces this paint. When CloseApp is
+            ' True, End stops the whole process at once. Otherwise only the form that holds the
+            ' button is closed.
             If Close_ = True Then
                 End
             Else
-                TryCast(Parent, Form).Close()
+                FindForm().Close()
                 ' Clicked_ is cleared only in this branch. The End branch never returns, so it
                 ' does not need it.
                 Clicked_ = False

@@ -46,7 +46,7 @@ Class LabelX
     Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
         State = MouseStates.None
         Invalidate()
-        MyBase.OnMouseEnter(e)
+        MyBase.OnMouseLeave(e)
     End Sub
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
         State = MouseStates.Down
@@ -56,7 +56,7 @@ Class LabelX
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
         State = MouseStates.Over
         Invalidate()
-        MyBase.OnMouseDown(e)
+        MyBase.OnMouseUp(e)
     End Sub
     Private Link_ As String
     Public Property Link() As String
