@@ -139,21 +139,23 @@ Class LabelX
             Case True
                 Select Case State
                     Case MouseStates.None
-                        G.DrawString(Text, Font, DropShadow, New Rectangle(0, 0, Width - 21, Text.Length + 7))
+                        G.DrawString(Text, Font, DropShadow, New Rectangle(0, 0, Width - 21, Height))
                     Case MouseStates.Over
                         ' The hand cursor is set while the link is hovered or pressed.
                         Cursor = Cursors.Hand
-                        G.DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Text.Length))
+                        G.DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Height))
                     Case MouseStates.Down
                         Cursor = Cursors.Hand
-                        G.DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Text.Length))
-                        ' Runs during painting in the Down state, so every repaint while pressed
-                        ' passes Link_ to Process.Start. Blank or whitespace links are skipped.
+                        G.DrawString(Text, Font, Brushes.Red, New Rectangle(0, 0, Width - 21, Height))
+                        ' Runs during painting in the Down state. The state then turns to Over, which
+                        ' looks the same, so later repaints while pressed do not open Link_ again.
+                        ' Blank or whitespace links are skipped.
                         ' Mono on Linux fails to open an address itself (its shell execute never reaches
                         ' xdg-open), so there the address is handed to xdg-open, as http:// when it has no
                         ' scheme (xdg-open takes "www." text for a file name, where Windows' shell opens it).
                         If Not String.IsNullOrWhiteSpace(Link_) Then
                             If Environment.OSVersion.Platform = PlatformID.Unix Then Process.Start("xdg-open", If(Link_.Contains(":"), Link_, "http://" & Link_)) Else Process.Start(Link_)
+                            State = MouseStates.Over
                         End If
                 End Select
         End Select

@@ -33,6 +33,9 @@ Public Class AboutTests
         Assert.That(box.Visible, [Is].False)
         Dim links As String() = {"mailto:contact@sampledev.example", "https://www.facebook.com/sampledev", "http://www.sampledev.example", "https://www.youtube.com/channel/SAMPLE_CHANNEL_ID"}
         Assert.That(WaitFor(Function() File.Exists(opened) AndAlso Not links.Except(File.ReadAllLines(opened)).Any()))
+        ' Each link opens once a press, though Click repaints it while pressed.
+        Threading.Thread.Sleep(1000)
+        Assert.That(File.ReadAllLines(opened), [Is].EquivalentTo(links))
         main.Dispose()
     End Sub
 End Class

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' The dark controls that every window is made of: the mouse events that they hand on, the
-''' close button inside a container.
+''' close button inside a container, and a link's text.
 ''' </summary>
 <TestFixture>
 Public Class ControlTests
@@ -28,5 +28,21 @@ Public Class ControlTests
         Next
         closing.Update()
         Assert.That(form.IsDisposed)
+    End Sub
+
+    <Test>
+    Public Sub ALinkWithShortTextIsDrawnWhole()
+        Dim form As New Form
+        Dim link As New LabelX With {.IsLink = True, .Text = "gy", .Size = New Size(80, 30)}
+        form.Controls.Add(link)
+        form.Show()
+
+        Using drawn As New Bitmap(link.Width, link.Height)
+            link.DrawToBitmap(drawn, New Rectangle(Point.Empty, drawn.Size))
+            Dim textRows = Enumerable.Range(0, drawn.Height).Where(Function(y) Enumerable.Range(0, drawn.Width).Any(Function(x) drawn.GetPixel(x, y).B > 150))
+            ' The descenders reach below the first Text.Length + 7 rows.
+            Assert.That(textRows.Max(), [Is].GreaterThan(link.Text.Length + 7))
+        End Using
+        form.Dispose()
     End Sub
 End Class

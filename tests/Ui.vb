@@ -90,12 +90,14 @@ Module Ui
     End Sub
 
     ''' <summary>
-    ''' Clicks a control as the left mouse button does: pressed (and painted so), released, clicked.
+    ''' Clicks a control as the left mouse button does: pressed (and painted so, then painted again,
+    ''' as when a window passes over it while the button is held), released, clicked.
     ''' </summary>
     Sub Click(ByVal target As Control)
         Dim e As New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0)
         Raise(target, "OnMouseDown", e)
         target.Update()
+        target.Refresh()
         Raise(target, "OnMouseUp", e)
         Raise(target, "OnClick", e)
     End Sub
