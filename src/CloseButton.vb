@@ -69,8 +69,8 @@ Class XCercle
 
             ' A sweep of 360 degrees from 1 degree draws a full circle. The Width - 1 and Height -
             ' 1 bounds keep the outline inside the client area.
-            .DrawArc(Pens.Gray, New Rectangle(0, 0, Width - 1, Height - 1), 1, 360)
             .FillPie(CircleBrush, New Rectangle(0, 0, Width - 1, Height - 1), 1, 360)
+            .DrawArc(Pens.Gray, New Rectangle(0, 0, Width - 1, Height - 1), 1, 360)
 
         End With
         ' The base call comes after the custom drawing, so Paint event handlers draw on top of the

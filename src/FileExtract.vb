@@ -12,7 +12,6 @@ Public Class FileExtract
         For Each asd As CabFileInfo In ci.GetFiles()
 
             If asd.Name = filename_ Then
-                Dim fsd As StreamReader = asd.OpenText()
                 ' Image.FromStream needs its stream to stay open for as long as the image is used.
                 Dim a As Image = Image.FromStream(asd.OpenRead)
                 Return a
