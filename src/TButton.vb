@@ -10,15 +10,14 @@ Public Class TButton : Inherits Control
 #Region "Control"
     Private State As MouseStates
     Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-        ' State takes the integer value that matches MouseStates (1 = Over).
-        State = 1 : Invalidate() : MyBase.OnMouseEnter(e) : End Sub
+        State = MouseStates.Over : Invalidate() : MyBase.OnMouseEnter(e) : End Sub
     Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-        State = 0 : Invalidate() : MyBase.OnMouseLeave(e) : End Sub
+        State = MouseStates.None : Invalidate() : MyBase.OnMouseLeave(e) : End Sub
     Protected Overrides Sub OnMouseDown(ByVal e As MouseEventArgs)
-        State = 2 : Invalidate() : MyBase.OnMouseDown(e) : End Sub
+        State = MouseStates.Down : Invalidate() : MyBase.OnMouseDown(e) : End Sub
     Protected Overrides Sub OnMouseUp(ByVal e As MouseEventArgs)
         ' Only a left-button release raises Click. Other buttons just return the look to hover.
-        State = 1 : Invalidate() : If e.Button = Windows.Forms.MouseButtons.Left Then : MyBase.OnClick(Nothing) : End If : MyBase.OnMouseUp(e) : End Sub
+        State = MouseStates.Over : Invalidate() : If e.Button = Windows.Forms.MouseButtons.Left Then : MyBase.OnClick(Nothing) : End If : MyBase.OnMouseUp(e) : End Sub
     ''' <summary>
     ''' This override is empty, so the base click handling raises nothing. Click comes only from
     ''' OnMouseUp and PerformClick.
