@@ -28,7 +28,7 @@ Public Class Frmain
         Next
     End Sub
     Dim opendialog As New OpenFileDialog With {.Filter = "Theme file |*.themepack;*.deskthemepack"}
-    Private Sub _ClickX(sender As Object, e As EventArgs) Handles TButton1.Click
+    Private Sub TButton1_Click(sender As Object, e As EventArgs) Handles TButton1.Click
         Try
             Dim i As Integer
             Dim r, BG, C, L As String
@@ -155,7 +155,7 @@ Public Class Frmain
     ''' <summary>
     ''' End stops the program at once, without closing the forms one by one.
     ''' </summary>
-    Private Sub _Click(sender As Object, e As EventArgs) Handles Btnexit.Click
+    Private Sub Btnexit_Click(sender As Object, e As EventArgs) Handles Btnexit.Click
         End
     End Sub
 
