@@ -9,12 +9,11 @@ Imports Microsoft.Deployment.Compression.Cab
 Public Class FileExtract
     Public Shared Function Extractimage(ByVal filename_ As String, ByVal themepath As String) As Image
         Dim ci As New CabInfo(themepath)
-        For Each asd As CabFileInfo In ci.GetFiles()
+        For Each entry As CabFileInfo In ci.GetFiles()
 
-            If asd.Name = filename_ Then
+            If entry.Name = filename_ Then
                 ' Image.FromStream needs its stream to stay open for as long as the image is used.
-                Dim a As Image = Image.FromStream(asd.OpenRead)
-                Return a
+                Return Image.FromStream(entry.OpenRead)
 
             End If
 
@@ -22,18 +21,17 @@ Public Class FileExtract
         Return Nothing
 
     End Function
-    Public Shared Function PlayAudio(ByVal filename_ As String, ByVal themepath As String) As Stream
+    Public Shared Function Extractaudio(ByVal filename_ As String, ByVal themepath As String) As Stream
         ' Returns Nothing when the package file does not exist.
-        If File.Exists(themepath) <> True Then
+        If Not File.Exists(themepath) Then
             Return Nothing
         End If
         Dim ci As New CabInfo(themepath)
-        For Each imagecab As CabFileInfo In ci.GetFiles()
+        For Each entry As CabFileInfo In ci.GetFiles()
 
-            If imagecab.Name = filename_ Then
+            If entry.Name = filename_ Then
                 ' The caller owns this stream and must close it.
-                Dim a As Stream = imagecab.OpenRead
-                Return a
+                Return entry.OpenRead
 
             End If
 
@@ -43,11 +41,10 @@ Public Class FileExtract
     End Function
     Public Shared Function Extractcursors(ByVal filename_ As String, ByVal themepath As String) As StreamReader
         Dim ci As New CabInfo(themepath)
-        For Each asd As CabFileInfo In ci.GetFiles()
+        For Each entry As CabFileInfo In ci.GetFiles()
 
-            If asd.Name = filename_ Then
-                Dim fsd As StreamReader = asd.OpenText()
-                Return fsd
+            If entry.Name = filename_ Then
+                Return entry.OpenText()
 
             End If
 
@@ -55,14 +52,14 @@ Public Class FileExtract
         Return Nothing
 
     End Function
-    Public Shared Function Extractwave(ByVal filename_ As String, ByVal themepath As String, ByVal dist As String)
+    Public Shared Function Extractwave(ByVal filename_ As String, ByVal themepath As String, ByVal destination As String)
         Dim ci As New CabInfo(themepath)
-        For Each asd As CabFileInfo In ci.GetFiles()
+        For Each entry As CabFileInfo In ci.GetFiles()
 
-            If asd.Name = filename_ Then
+            If entry.Name = filename_ Then
 
-                ' Writes the matched entry to the path in dist.
-                ci.UnpackFile(asd.Name, dist)
+                ' Writes the matched entry to the path in destination.
+                ci.UnpackFile(entry.Name, destination)
                 Exit For
 
             End If

@@ -272,7 +272,7 @@ Public Class Frmain
         Return Drawing.Imaging.ImageFormat.Png ' return png for any other extension
     End Function
     Private Sub PlayAudioToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles PlayAudioToolStripMenuItem.Click
-        My.Computer.Audio.Play(FileExtract.PlayAudio(ListTheme.SelectedNode.Text, Themepath), AudioPlayMode.Background)
+        My.Computer.Audio.Play(FileExtract.Extractaudio(ListTheme.SelectedNode.Text, Themepath), AudioPlayMode.Background)
     End Sub
 
     Private Sub BtnDetails_Click(sender As Object, e As EventArgs) Handles BtnDetails.Click

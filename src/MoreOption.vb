@@ -12,7 +12,7 @@ Public Class MoreOption
     Private Sub Btnply_Click(sender As Object, e As EventArgs) Handles Btnply.Click
         If ComboSound.Items.Count = 0 Then Exit Sub
         ' Background mode returns at once, so the dialog stays usable during playback.
-        My.Computer.Audio.Play(FileExtract.PlayAudio(CStr(ComboSound.SelectedItem), Frmain.Themepath), AudioPlayMode.Background)
+        My.Computer.Audio.Play(FileExtract.Extractaudio(CStr(ComboSound.SelectedItem), Frmain.Themepath), AudioPlayMode.Background)
     End Sub
 
     Private Sub MoreOption_Load(sender As Object, e As EventArgs) Handles MyBase.Load

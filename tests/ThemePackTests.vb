@@ -169,8 +169,8 @@ Public Class ThemePackTests
         FileExtract.Extractwave("ding.wav", Pack, wave)
 
         Assert.That(FileExtract.Extractimage("img1.jpg", Pack).Size, [Is].EqualTo(New Size(64, 48)))
-        Assert.That(New BinaryReader(FileExtract.PlayAudio("ding.wav", Pack)).ReadBytes(100000), [Is].EqualTo(Entry("ding.wav")))
-        Assert.That(FileExtract.PlayAudio("ding.wav", Pack & ".missing"), [Is].Null)
+        Assert.That(New BinaryReader(FileExtract.Extractaudio("ding.wav", Pack)).ReadBytes(100000), [Is].EqualTo(Entry("ding.wav")))
+        Assert.That(FileExtract.Extractaudio("ding.wav", Pack & ".missing"), [Is].Null)
         Assert.That(New BinaryReader(FileExtract.Extractcursors("arrow.cur", Pack).BaseStream).ReadBytes(100), [Is].EqualTo(Entry("arrow.cur")))
         Assert.That(File.ReadAllBytes(wave), [Is].EqualTo(Entry("ding.wav")))
     End Sub
