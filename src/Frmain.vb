@@ -7,7 +7,7 @@ Public Class Frmain
     <DllImport("user32.dll", EntryPoint:="LoadCursorFromFile")>
     Private Shared Function LoadCursorFromFile(ByVal lpFileName As String) As IntPtr
     End Function
-    Private ThemeReader As String
+    Private ThemeText As String
     Sub New()
 
         ' This call is required by the designer.
@@ -21,9 +21,9 @@ Public Class Frmain
     ''' index.
     ''' </summary>
     Private Sub ClearSubNod()
-        For Each dd As TreeNode In ListTheme.Nodes
-            If dd.Nodes.Count > 0 Then
-                dd.Nodes.Clear()
+        For Each rootNode As TreeNode In ListTheme.Nodes
+            If rootNode.Nodes.Count > 0 Then
+                rootNode.Nodes.Clear()
             End If
         Next
     End Sub
@@ -50,57 +50,57 @@ Public Class Frmain
                 ' index: 0 Theme, 1 Images, 2 Sounds, 3 Cursors, the order the designer adds them
                 ' in. The .theme entries are read first, so every image is checked against this
                 ' pack's theme text, which is empty when the pack has none.
-                Dim cabex As New CabInfo(Themepath)
-                ThemeReader = ""
-                For Each Filenex As CabFileInfo In cabex.GetFiles.OrderBy(Function(f) IO.Path.GetExtension(f.Name).ToLower <> ".theme")
-                    Select Case IO.Path.GetExtension(Filenex.Name).ToLower
+                Dim cab As New CabInfo(Themepath)
+                ThemeText = ""
+                For Each entry As CabFileInfo In cab.GetFiles.OrderBy(Function(f) IO.Path.GetExtension(f.Name).ToLower <> ".theme")
+                    Select Case IO.Path.GetExtension(entry.Name).ToLower
                         Case ".theme"
-                            ListTheme.Nodes(0).Nodes.Add(Filenex.Name)
-                            ' ThemeReader keeps the text of the last .theme entry met. The line
+                            ListTheme.Nodes(0).Nodes.Add(entry.Name)
+                            ' ThemeText keeps the text of the last .theme entry met. The line
                             ' scan below and the Theme view read this copy.
-                            ThemeReader = Filenex.OpenText().ReadToEnd
+                            ThemeText = entry.OpenText().ReadToEnd
                         Case ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tiff" 'check if file extension equals to jpg | jpeg | png | gif | bmp | tiff
-                            ListTheme.Nodes(1).Nodes.Add(Filenex.Name)
-                            MoreOption.ComboBackground.Items.Add(Filenex.Name)
+                            ListTheme.Nodes(1).Nodes.Add(entry.Name)
+                            MoreOption.ComboBackground.Items.Add(entry.Name)
 
 
-                            If ThemeReader.Contains(Filenex.Name) Then
+                            If ThemeText.Contains(entry.Name) Then
                                 ' The node just added is the last child. It is shown in red when
                                 ' the theme text names the image.
                                 ListTheme.Nodes(1).Nodes(ListTheme.Nodes(1).Nodes.Count - 1).ForeColor = Color.Red
                             End If
 
                         Case ".wav"
-                            ListTheme.Nodes(2).Nodes.Add(Filenex.Name)
-                            MoreOption.ComboSound.Items.Add(Filenex.Name)
+                            ListTheme.Nodes(2).Nodes.Add(entry.Name)
+                            MoreOption.ComboSound.Items.Add(entry.Name)
 
                         Case ".cur", ".ani"
-                            ListTheme.Nodes(3).Nodes.Add(Filenex.Name)
+                            ListTheme.Nodes(3).Nodes.Add(entry.Name)
                     End Select
 
                 Next
-                For lc = 0 To ThemeReader.Split(vbCrLf).Length - 1
-                    C = ThemeReader.Split(Environment.NewLine)(lc)
+                For lc = 0 To ThemeText.Split(vbCrLf).Length - 1
+                    C = ThemeText.Split(Environment.NewLine)(lc)
                     If C.Contains("ColorizationColor=") Then
                         ' Only the part after "X" is used, with "#" put in front. For example,
                         ' "ColorizationColor=0XC40078D7" becomes "#C40078D7".
                         MoreOption.ColorX1.SetColor = ColorTranslator.FromHtml("#" & C.Split("X")(1))
                         MoreOption.LabelX6.Text = "0X" & C.Split("X")(1)
                     End If
-                    L = ThemeReader.Split(Environment.NewLine)(lc)
+                    L = ThemeText.Split(Environment.NewLine)(lc)
                     If L.Contains("Interval=") Then
                         ' CInt throws on a value that is not a number. The Catch below then shows
                         ' the message and the rest of the scan is skipped.
                         MoreOption.Interval_.Value = CInt(C.Split("=")(1))
                     End If
 
-                    r = ThemeReader.Split(Environment.NewLine)(lc)
+                    r = ThemeText.Split(Environment.NewLine)(lc)
                     ' The flag i means only the first DisplayName line is used.
                     If r.Contains("DisplayName=") AndAlso i = 0 Then
                         MoreOption.LabelX5.Text = r.Split("=")(1)
                         i = 1
                     End If
-                    BG = ThemeReader.Split(Environment.NewLine)(lc)
+                    BG = ThemeText.Split(Environment.NewLine)(lc)
                     If BG.Contains("BrandImage=") Then
                         ' Removes the brand image from the background list so it is not offered as
                         ' a wallpaper.
@@ -129,9 +129,9 @@ Public Class Frmain
     ''' Remove because changing the list inside For Each would throw.
     ''' </summary>
     Private Sub CheckBackGround(Imgname As String)
-        For Each d In MoreOption.ComboBackground.Items
-            If Imgname.Contains(d) Then
-                MoreOption.ComboBackground.Items.Remove(d)
+        For Each item In MoreOption.ComboBackground.Items
+            If Imgname.Contains(item) Then
+                MoreOption.ComboBackground.Items.Remove(item)
                 Exit Sub
             End If
         Next
@@ -160,8 +160,6 @@ Public Class Frmain
     End Sub
 
     Private Sub ListTheme_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles ListTheme.AfterSelect
-        Dim stuID As Integer
-
         ListTheme.Cursor = Cursors.Default
         ' The folder is rebuilt on every selection to drop the previous cursor file. Errors such
         ' as a file still in use are ignored.
@@ -188,16 +186,14 @@ Public Class Frmain
             Case ".theme"
                 RichTextBoxX1.Clear()
                 RichTextBoxX1.Visible = True
-                RichTextBoxX1.AppendText(ThemeReader)
+                RichTextBoxX1.AppendText(ThemeText)
                 SaveXToolStripMenuItem.Text = "Save Theme as"
                 PlayAudioToolStripMenuItem.Enabled = False
             Case ".jpg", ".jpeg", ".png", ".gif", ".bmp", ".tiff"
-                Dim myimg As Image
                 RichTextBoxX1.Visible = False
                 SaveXToolStripMenuItem.Text = "Save Image as"
                 PlayAudioToolStripMenuItem.Enabled = False
-                myimg = FileExtract.Extractimage(ListTheme.SelectedNode.Text, Themepath)
-                Pic_.Image = myimg
+                Pic_.Image = FileExtract.Extractimage(ListTheme.SelectedNode.Text, Themepath)
             Case ".wav"
                 SaveXToolStripMenuItem.Text = "Save Sound as"
                 PlayAudioToolStripMenuItem.Enabled = True
@@ -207,10 +203,8 @@ Public Class Frmain
                 ' LoadCursorFromFile needs a path, so the cursor is first written to the temp
                 ' folder.
                 IconTempFolder = Path.Combine(IconTempFolder, Path.GetFileName(ListTheme.SelectedNode.Text))
-                Dim bytes(4096) As Byte
                 Using output As New FileStream(IconTempFolder, FileMode.Create, FileAccess.Write)
                     FileExtract.Extractcursors(ListTheme.SelectedNode.Text, Themepath).BaseStream.CopyTo(output)
-                    output.Write(bytes, 0, stuID)
                 End Using
                 ' The cursor is previewed over the tree until the mouse leaves it.
                 ListTheme.Cursor = New Cursor(LoadCursorFromFile(IconTempFolder))
@@ -233,7 +227,7 @@ Public Class Frmain
                 Case "Theme"
                     ' The dialog has asked before an existing file is overwritten.
                     File.Create(saveDialog.FileName).Close()
-                    File.WriteAllText(saveDialog.FileName, ThemeReader)
+                    File.WriteAllText(saveDialog.FileName, ThemeText)
                 Case "Images"
                     Dim savedImage As Image = FileExtract.Extractimage(ListTheme.SelectedNode.Text, Themepath)
                     ' The format comes from the extension of the chosen file name, not from the
@@ -243,11 +237,8 @@ Public Class Frmain
                 Case "Sounds"
                     FileExtract.Extractwave(ListTheme.SelectedNode.Text, Themepath, saveDialog.FileName)
                 Case "Cursors"
-                    Dim stuID As Int32
-                    Dim bytes(4096) As Byte
                     Using output As New FileStream(saveDialog.FileName, FileMode.Create, FileAccess.Write)
                         FileExtract.Extractcursors(ListTheme.SelectedNode.Text, Themepath).BaseStream.CopyTo(output)
-                        output.Write(bytes, 0, stuID)
                     End Using
 
             End Select
