@@ -1,36 +1,24 @@
-Imports System.Drawing, System.ComponentModel
 Imports System.Drawing.Drawing2D
 Class XCercle
     Inherits Control
 
-    Private State As MouseStates
-
-    Private MinimumHeight_ As Integer = 18
     Public ReadOnly Property MinimumHeight() As Integer
         Get
             Return Height
         End Get
     End Property
 
-    Private ConnetionStatus_ As Boolean = True
+    Private ConnectionStatus_ As Boolean = True
     Public Property ConnectionStatus() As Boolean
         Get
-            Return ConnetionStatus_
+            Return ConnectionStatus_
         End Get
         Set(ByVal value As Boolean)
-            ConnetionStatus_ = value
+            ConnectionStatus_ = value
             ' Repaints right away, so the light changes colour as soon as the status is set.
             Invalidate()
         End Set
     End Property
-
-    Private InnerTexture As TextureBrush = Draw.NoiseBrush(New Color() {Color.FromArgb(45, 41, 37), Color.FromArgb( _
-47, 43, 39), Color.FromArgb(43, 39, 35)})
-
-    Private TabBGTexture As TextureBrush = Draw.NoiseBrush(New Color() {Color.FromArgb(55, 51, 48), Color.FromArgb( _
-57, 53, 50), Color.FromArgb(53, 49, 46)})
-
-    Private B As Bitmap, G As Graphics
 
     ''' <summary>
     ''' The styles, colours, font and text are applied when the handle is created. Any BackColor,
@@ -138,9 +126,9 @@ Class ContextMenuStripX
         ' The menu is rendered with the custom ColorTable. Its margin, check and item colours all
         ' match the 40,40,40 background.
         Me.Renderer = New ToolStripProfessionalRenderer(New ColorTable)
-        ' Zero converts to False, which hides the check and image margins.
-        Me.ShowCheckMargin = 0
-        Me.ShowImageMargin = 0
+        ' The check and image margins are hidden.
+        Me.ShowCheckMargin = False
+        Me.ShowImageMargin = False
 
         MyBase.OnHandleCreated(e)
     End Sub
@@ -270,10 +258,6 @@ Class OnOff
             .SmoothingMode = SmoothingMode.HighQuality
             .Clear(Color.FromArgb(40, 40, 40))
 
-            Dim BGGradient As LinearGradientBrush = New LinearGradientBrush(New Rectangle(0, 0, _
-                                            Width, Height), Color.FromArgb(25, 25, 25), _
-                                              Color.FromArgb(35, 35, 35), 90S)
-
             Dim BorderColour As New SolidBrush(Color.FromArgb(0, 191, 255))
 
             If On_Off Then
@@ -306,9 +290,6 @@ Class OnOff
                 ' Border
                 .DrawRectangle(New Pen(BorderColour), New Rectangle(0, 0, Width - 1, Height - 1))
             Else
-                Dim OFF_Gradient As LinearGradientBrush = New LinearGradientBrush(New Rectangle(0, 0, _
-                                                                   Width, Height), Color.FromArgb(40, 40, 40), _
-                                                                          Color.FromArgb(80, 80, 80), 90S)
                 .FillRectangle(Draw.TabBGTexture, New Rectangle(0, 0, Width - 1, Height - 1))
 
                 ' Circle
@@ -393,7 +374,6 @@ Class CloseButton
         End Set
     End Property
 
-    Private MinimumHeight_ As Integer = 18
     Public ReadOnly Property MinimumHeight() As Integer
         Get
             Return Height
@@ -460,7 +440,6 @@ Class CloseButton
             .SmoothingMode = SmoothingMode.HighQuality
             .Clear(Color.FromArgb(40, 40, 40))
 
-            Dim GradientRect As Rectangle = New Rectangle(0, 0, Width, Height)
             Dim NoiseTexture As TextureBrush = Draw.NoiseBrush(New Color() {Color.FromArgb(45, 41, 37), Color.FromArgb( _
            47, 43, 39), Color.FromArgb(43, 39, 35)})
 

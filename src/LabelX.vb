@@ -1,5 +1,3 @@
-Imports System.Drawing.Drawing2D
-
 ''' <summary>
 ''' Draws text on a noise texture. MouseEven adds a hover colour, and IsLink makes the text act as a
 ''' link that opens Link.
@@ -101,16 +99,13 @@ Class LabelX
     End Sub
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
-        Dim x As Boolean = True
-
         MyBase.OnPaint(e)
         Dim G As Graphics = e.Graphics
         G.Clear(Color.Transparent)
         Dim Base As New Rectangle(0, 0, Width, Height)
-        Dim BaseGrad As New Drawing2D.LinearGradientBrush(Base, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35), 90.0F)
         G.FillRectangle(TabBGTexture, Base)
 
-        Dim DropShadow As New SolidBrush(Color.FromArgb(0, 191, 255))
+        Dim LinkBrush As New SolidBrush(Color.FromArgb(0, 191, 255))
 
         Select Case IsLink_
             Case False
@@ -139,7 +134,7 @@ Class LabelX
             Case True
                 Select Case State
                     Case MouseStates.None
-                        G.DrawString(Text, Font, DropShadow, New Rectangle(0, 0, Width - 21, Height))
+                        G.DrawString(Text, Font, LinkBrush, New Rectangle(0, 0, Width - 21, Height))
                     Case MouseStates.Over
                         ' The hand cursor is set while the link is hovered or pressed.
                         Cursor = Cursors.Hand

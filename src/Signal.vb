@@ -22,13 +22,6 @@ Class Signal
         Font = New Font("Verdana", 7, FontStyle.Bold)
     End Sub
 
-    Private G As Graphics
-    Private B As Bitmap
-
-    Private R1 As Rectangle
-    Private R2 As Rectangle
-    Private B1 As SolidBrush
-    Private B2 As Drawing2D.LinearGradientBrush
     ''' <summary>
     ''' Empty on purpose. With UserPaint and AllPaintingInWmPaint, all drawing is left to OnPaint.
     ''' </summary>

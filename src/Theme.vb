@@ -27,13 +27,11 @@ Class Theme : Inherits Control
 
     Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
         MyBase.OnPaint(e)
-        MyBase.OnPaint(e)
         Dim G As Graphics = e.Graphics
         G.Clear(Color.FromArgb(40, 40, 40))
         Dim Base As New Rectangle(0, 0, Width, Height)
         Dim BaseGrad As New Drawing2D.LinearGradientBrush(Base, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35), 90.0F)
         G.FillRectangle(BaseGrad, Base)
-        Dim TabBG As New Drawing2D.HatchBrush(Drawing2D.HatchStyle.Percent10, Color.FromArgb(25, 25, 25), Color.FromArgb(35, 35, 35))
 
 
         ' The texture is painted first, then the inner texture covers the edges: a 20px title bar
