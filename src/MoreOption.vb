@@ -1,9 +1,4 @@
-Imports System.Drawing.Color
 Public Class MoreOption
-
-    Private Sub LabelX6_Click(sender As Object, e As EventArgs)
-
-    End Sub
 
     Private Sub BtnOk_Click(sender As Object, e As EventArgs) Handles BtnOk.Click
         Me.Close()
