@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 7: the About box, opened from the main window's "About" label.
+''' The About box, opened from the main window's "About" label.
 ''' </summary>
 <TestFixture>
 Public Class AboutTests

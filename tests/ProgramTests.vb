@@ -1,5 +1,5 @@
 ''' <summary>
-''' Jobs 1 and 8: the program run as its own process, as a user starts it, and clicked with xdotool.
+''' The program run as its own process, as a user starts it, and clicked with xdotool.
 ''' </summary>
 <TestFixture>
 Public Class ProgramTests

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Jobs 2 to 6 through the main window's own handlers, with the modal windows answered as a user
-''' would; and the extraction rules that they rest on.
+''' Opening a pack, previewing, saving, playing and the theme details, through the main window's own
+''' handlers, with the modal windows answered as a user would; and the extraction rules that they rest on.
 ''' </summary>
 <TestFixture>
 Public Class ThemePackTests
