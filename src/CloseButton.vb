@@ -440,10 +440,7 @@ Class CloseButton
             .SmoothingMode = SmoothingMode.HighQuality
             .Clear(Color.FromArgb(40, 40, 40))
 
-            Dim NoiseTexture As TextureBrush = Draw.NoiseBrush(New Color() {Color.FromArgb(45, 41, 37), Color.FromArgb( _
-           47, 43, 39), Color.FromArgb(43, 39, 35)})
-
-            .FillRectangle(NoiseTexture, New Rectangle(0, 0, Width - 1, Height - 1))
+            .FillRectangle(Draw.InnerTexture, New Rectangle(0, 0, Width - 1, Height - 1))
 
             ' State
             Select Case State

@@ -77,10 +77,6 @@ Class LabelX
             Invalidate()
         End Set
     End Property
-    Private TabBGTexture As TextureBrush = Draw.NoiseBrush(New Color() {Color.FromArgb(55, 51, 48),
-                                                                        Color.FromArgb(57, 53, 50),
-                                                                        Color.FromArgb(53, 49, 46)})
-
     Protected Overrides Sub OnHandleCreated(ByVal e As System.EventArgs)
         SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.SupportsTransparentBackColor, True)
         DoubleBuffered = True
@@ -103,7 +99,7 @@ Class LabelX
         Dim G As Graphics = e.Graphics
         G.Clear(Color.Transparent)
         Dim Base As New Rectangle(0, 0, Width, Height)
-        G.FillRectangle(TabBGTexture, Base)
+        G.FillRectangle(Draw.TabBGTexture, Base)
 
         Dim LinkBrush As New SolidBrush(Color.FromArgb(0, 191, 255))
 
